@@ -154,16 +154,16 @@ Namespace ASP
         ''' <summary>
         ''' Writes the inline page script by alternating slices of the page's string resource with
         ''' values only known per request, namely client IDs. The slices are contiguous. Each offset
-        ''' is the previous offset plus its length: 0+333=333, 333+258=591, 591+587=1178,
-        ''' 1178+588=1766, and the last slice ends at 1766+11810=13576. Inserting, dropping or
+        ''' is the previous offset plus its length: 0+98=98, 98+38=136, 136+551=687,
+        ''' 687+78=765, and the last slice ends at 765+1065=1830. Inserting, dropping or
         ''' reordering a write without moving these offsets splices script text at the wrong point.
         ''' </summary>
         Private Sub __RenderRadCodeBlock1(ByVal __w As System.Web.UI.HtmlTextWriter, ByVal parameterContainer As System.Web.UI.Control)
             ' The start/length pairs passed to the tracing helper tile without gaps in the same
-            ' way: 1015+333=1348, 1348+26=1374, and so on up to 3237+11810=15047. The lengths of
-            ' the slice pieces match the lengths given to WriteUTF8ResourceString.
+            ' way: 1015+333=1348, 1348+26=1374, and so on up to 3237+11810=15047. They are
+            ' positions in the page's markup, not in the string resource.
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 1015, 333, True})
-            Me.WriteUTF8ResourceString(__w, 0, 333, True)
+            Me.WriteUTF8ResourceString(__w, 0, 98, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 1348, 26, False})
             ' ClientID, not ID, is written because $find on the client needs the rendered id. This
@@ -171,7 +171,7 @@ Namespace ASP
             __w.Write(Me.RadTreeView1.ClientID)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 1374, 258, True})
-            Me.WriteUTF8ResourceString(__w, 333, 258, True)
+            Me.WriteUTF8ResourceString(__w, 98, 38, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 1632, 31, False})
             __w.Write(Me.RadAjaxManager1.ClientID)
@@ -186,13 +186,13 @@ Namespace ASP
             __w.Write(Me.RadTreeView1.ClientID)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 1859, 587, True})
-            Me.WriteUTF8ResourceString(__w, 591, 587, True)
+            Me.WriteUTF8ResourceString(__w, 136, 551, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 2446, 28, False})
             __w.Write(Me.RadTreeView1.ClientID)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 2474, 588, True})
-            Me.WriteUTF8ResourceString(__w, 1178, 588, True)
+            Me.WriteUTF8ResourceString(__w, 687, 78, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 3062, 31, False})
             __w.Write(Me.RadAjaxManager1.ClientID)
@@ -206,7 +206,7 @@ Namespace ASP
             __w.Write(Me.RadAjaxManager1.ClientID)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/navigation/administration.aspx", 3237, 11810, True})
-            Me.WriteUTF8ResourceString(__w, 1766, 11810, True)
+            Me.WriteUTF8ResourceString(__w, 765, 1065, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
         End Sub
 

@@ -128,6 +128,8 @@ Partial Class navigation_administration
     Sub ShowHideTreeNodes()
 
         Dim PRModulePermissions As Boolean = False
+        ' A status left by an earlier request would turn the role tooltips into licence ones.
+        Session.Remove("ValidStatus")
 
         If Not SecurityAdmin.QueryIfSecurityAdminRole("PS Account Discovery", HttpContext.Current.Session("Roles")) Then
             HideOrDisableNode("PS Account Discovery")
@@ -346,8 +348,8 @@ Partial Class navigation_administration
     Sub EnableDisableResetPortalTreeNodes()
         Dim TempValidStatus As Integer = PasswordResetPortal.License.ValidateLicenseKey()
         ' This must be set before the HideOrDisableNode calls below, so their tooltips reflect
-        ' this module's licence status. Until this runs, HideOrDisableNode calls made from
-        ' ShowHideTreeNodes read whatever status an earlier request left in the session.
+        ' this module's licence status. ShowHideTreeNodes clears it first, so the calls made
+        ' there give the role tooltip.
         Session("ValidStatus") = TempValidStatus
         PasswordResetHome.Text = "0"
 

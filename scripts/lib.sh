@@ -29,7 +29,7 @@ build() {
 start_database() {
     local cluster
     cluster="$(pg_lsclusters -h | head -1 | awk '{print $1 " " $2}')"
-    pg_ctlcluster $cluster start 2>/dev/null || true
+    pg_ctlcluster $cluster start >/dev/null 2>&1 || true
     psql_admin() { su postgres -c "psql -qtAc \"$1\""; }
     [ "$(psql_admin "SELECT 1 FROM pg_roles WHERE rolname = 'admintree'")" = 1 ] ||
         psql_admin "CREATE ROLE admintree LOGIN PASSWORD 'admintree'"

@@ -88,7 +88,7 @@ Public Class PageTests
     <Fact>
     Public Sub EmergencyAccessSeesEverySectionExpandedWithOnlyLicenceRules()
         SetSharedRows(audited:=False)
-        Sql("INSERT INTO admintreeviewstatus VALUES ('Passwordstate\EmergencyAccess', 1, false) ON CONFLICT DO NOTHING")
+        Sql("INSERT INTO admintreeviewstatus VALUES ('Passwordstate\EmergencyAccess', 1, false) ON CONFLICT (userid, node) DO UPDATE SET expanded = false")
         Dim page As Browser = Browser.SignIn("Passwordstate\EmergencyAccess", True, {})
         Dim nodes As Dictionary(Of String, TreeNode) = page.Nodes()
         Assert.Equal({True, True, True}, {nodes("1").Expanded, nodes("2").Expanded, nodes("3").Expanded})

@@ -101,7 +101,7 @@ Namespace Telerik.Web.UI
             End Set
         End Property
 
-        Public ReadOnly Property TreeView As RadTreeView
+        Friend ReadOnly Property TreeView As RadTreeView
             Get
                 If TypeOf Owner Is RadTreeNode Then Return DirectCast(Owner, RadTreeNode).TreeView
                 Return TryCast(Owner, RadTreeView)

@@ -28,7 +28,7 @@ Partial Class navigation_administration
                 ' is handled again. The tooltip is then rewritten using the licence status set
                 ' inside each call.
                 EnableDisableResetPortalTreeNodes()
-                EnableDisableSiteLocatiomTreeNodes()
+                EnableDisableSiteLocationTreeNodes()
 
                 ' These query-string values come from the redirects in
                 ' RadAjaxManager1_AjaxRequest.
@@ -49,7 +49,7 @@ Partial Class navigation_administration
             Else
 
                 EnableDisableResetPortalTreeNodes()
-                EnableDisableSiteLocatiomTreeNodes()
+                EnableDisableSiteLocationTreeNodes()
                 RadTreeView1.FindNodeByText("Passwordstate Administration").Expanded = True
                 RadTreeView1.FindNodeByText("Remote Site Administration").Expanded = True
                 RadTreeView1.FindNodeByText("Password Reset Portal Administration").Expanded = True
@@ -394,7 +394,7 @@ Partial Class navigation_administration
     End Sub
 
 
-    Sub EnableDisableSiteLocatiomTreeNodes()
+    Sub EnableDisableSiteLocationTreeNodes()
         Dim TempValidStatus As Integer = License.ValidateRemoteSiteLicenseKey()
         ' This must be set before HideOrDisableNode runs below, because that method reads
         ' Session("ValidStatus") to pick the tooltip. It also replaces the value stored by

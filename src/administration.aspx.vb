@@ -90,8 +90,7 @@ Partial Class navigation_administration
     ''' </summary>
     Sub ExpandCollapseNodes()
 
-        Dim dt As New DataTable
-        dt = SecurityAdmin.QueryAdminTreeViewStatus()
+        Dim dt As DataTable = SecurityAdmin.QueryAdminTreeViewStatus()
 
         Dim sNode1 As Boolean = True
         Dim sNode2 As Boolean = True
